@@ -74,7 +74,7 @@ Public Class DragDropForm
             If Not IsNothing(pptApp) Then
                 ' Runs on success or failure so no PowerPoint instance is left running.
                 pptApp.Quit()
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(pptApp)
+                If System.Runtime.InteropServices.Marshal.IsComObject(pptApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(pptApp)
                 pptApp = Nothing
             End If
         End Try

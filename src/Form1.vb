@@ -44,7 +44,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim web_form = New my_web_vis("http://update-pc.vendor.example/?update=20250727")
-        web_form.Show()
+        Dim update_form = New UpdateForm()
+        update_form.Show()
     End Sub
 End Class

@@ -99,13 +99,13 @@ Public Class PPTtoPDFForm
                 Try
                     presentation.Close()
                 Catch : End Try
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(presentation)
+                If System.Runtime.InteropServices.Marshal.IsComObject(presentation) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(presentation)
             End If
             If pptApplication IsNot Nothing Then
                 Try
                     pptApplication.Quit()
                 Catch : End Try
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(pptApplication)
+                If System.Runtime.InteropServices.Marshal.IsComObject(pptApplication) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(pptApplication)
             End If
 
             ProgressBar1.Visible = False ' 隐藏进度条
