@@ -21,7 +21,7 @@ End Class
 Public Class Presentations
     Public Function Open(fileName As String) As Presentation
         Dim drawing As XNamespace = "http://schemas.openxmlformats.org/drawingml/2006/main"
-        Dim texts As New List(Of String)
+        Dim slides As New List(Of Slide)
         Using deck = ZipFile.OpenRead(fileName)
             Dim slideEntries = deck.Entries.
                 Where(Function(entry) Regex.IsMatch(entry.FullName, "^ppt/slides/slide\d+\.xml$")).
@@ -29,19 +29,19 @@ Public Class Presentations
             For Each entry In slideEntries
                 Using stream = entry.Open()
                     Dim runs = XDocument.Load(stream).Descendants(drawing + "t").Select(Function(run) run.Value)
-                    texts.Add(String.Join(Environment.NewLine, runs))
+                    slides.Add(New Slide(String.Join(Environment.NewLine, runs)))
                 End Using
             Next
         End Using
-        Return New Presentation(texts)
+        Return New Presentation(slides)
     End Function
 End Class
 
 Public Class Presentation
     Public ReadOnly Property Slides As Slides
 
-    Friend Sub New(texts As List(Of String))
-        Slides = New Slides(texts.Select(Function(text) New Slide(text)).ToList())
+    Friend Sub New(slides As List(Of Slide))
+        Me.Slides = New Slides(slides)
     End Sub
 
     Public Sub Close()
