@@ -40,6 +40,7 @@ Public Class DragDropForm
         Dim presentation As Object = Nothing
 
         Try
+            AllowDrop = False ' 转换期间不接受新的拖放
             presentation = pptApp.Presentations.Open(pptPath)
             Dim slideCount As Integer = presentation.Slides.Count
             ' With zero slides the loop is skipped and the message reports 0 images.
@@ -70,6 +71,7 @@ Public Class DragDropForm
         Catch ex As Exception
             MessageBox.Show($"转换失败：{ex.Message}", "错误", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            AllowDrop = True
             ' 关闭 PowerPoint
             If Not IsNothing(pptApp) Then
                 ' Runs on success or failure so no PowerPoint instance is left running.

@@ -53,6 +53,7 @@ Public Class PPTtoPDFForm
             Directory.CreateDirectory(outputFolder) ' 创建输出文件夹
             pdfPath = Path.Combine(outputFolder, $"{shortName}_{timestamp}.pdf") ' PDF 输出路径
             ProgressBar1.Visible = True ' 显示进度条
+            Me.AllowDrop = False ' 转换期间不接受新的拖放
             ProgressBar1.Minimum = 0
 
             ' 启动 PowerPoint 应用
@@ -109,6 +110,7 @@ Public Class PPTtoPDFForm
             End If
 
             ProgressBar1.Visible = False ' 隐藏进度条
+            Me.AllowDrop = True
         End Try
     End Sub
 
@@ -116,12 +118,14 @@ Public Class PPTtoPDFForm
     Private Sub MergeImagesToPDF(imageFolder As String, pdfPath As String, slideCount As Integer)
         Dim pdfDoc As iTextSharp.text.Document = Nothing
         Dim pdfWriter As iTextSharp.text.pdf.PdfWriter = Nothing
+        Dim pdfStream As FileStream = Nothing
 
         Try
             ' 创建 PDF 文档（A4 横向）
             pdfDoc = New iTextSharp.text.Document(PageSize.A4.Rotate(), 10, 10, 10, 10)
             ' FileMode.Create overwrites an existing PDF at this path.
-            pdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(pdfDoc, New FileStream(pdfPath, FileMode.Create))
+            pdfStream = New FileStream(pdfPath, FileMode.Create)
+            pdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(pdfDoc, pdfStream)
             pdfDoc.Open()
 
             ' 获取所有导出的图片并排序
@@ -154,6 +158,8 @@ Public Class PPTtoPDFForm
                 ProgressBar1.Value = CInt(ProgressBar1.Maximum / 2 + i * (ProgressBar1.Maximum / 2) / slideCount)
                 Application.DoEvents() ' 处理 UI 事件
             Next
+            ' Closing writes out the PDF, so its failure (no image added, say) is reported.
+            pdfDoc.Close()
 
         Catch ex As Exception
             ' 捕获异常并抛出带详细信息的异常
@@ -161,7 +167,8 @@ Public Class PPTtoPDFForm
         Finally
             ' 关闭 PDF 文档，释放资源
             If pdfDoc IsNot Nothing Then
-                ' The document is closed before the writer, and close errors are ignored.
+                ' After a failure the document is closed before the writer, close errors are
+                ' ignored, and the file is released.
                 Try
                     pdfDoc.Close()
                 Catch : End Try
@@ -171,6 +178,7 @@ Public Class PPTtoPDFForm
                     pdfWriter.Close()
                 Catch : End Try
             End If
+            If pdfStream IsNot Nothing Then pdfStream.Dispose()
         End Try
     End Sub
 
