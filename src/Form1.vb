@@ -2,14 +2,14 @@ Public Class Form1
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
 
         ' Show is modeless, so every click opens another independent window.
-        Dim D1 = New DragDropForm()
-        D1.Show()
+        Dim imageForm = New DragDropForm()
+        imageForm.Show()
 
     End Sub
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
-        Dim C1 = New PPTtoPDFForm()
-        C1.Show()
+        Dim pdfForm = New PPTtoPDFForm()
+        pdfForm.Show()
     End Sub
 
     Private Sub PictureBox5_Click(sender As Object, e As EventArgs) Handles PictureBox5.Click
